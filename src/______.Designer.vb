@@ -1,0 +1,108 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frm汎用聖書ウインドウ
+    Inherits System.Windows.Forms.Form
+
+    'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Windows フォーム デザイナで必要です。
+    Private components As System.ComponentModel.IContainer
+
+    'メモ: 以下のプロシージャは Windows フォーム デザイナで必要です。
+    'Windows フォーム デザイナを使用して変更できます。  
+    'コード エディタを使って変更しないでください。
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm汎用聖書ウインドウ))
+        Me.ListBox1 = New System.Windows.Forms.ListBox
+        Me.CMB2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.すべてをすべてをToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.選択範囲コピーToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.選択文字列を検索画面に送るToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.TextBox1 = New System.Windows.Forms.RichTextBox
+        Me.CMB2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ListBox1
+        '
+        Me.ListBox1.FormattingEnabled = True
+        Me.ListBox1.ItemHeight = 12
+        Me.ListBox1.Location = New System.Drawing.Point(94, 72)
+        Me.ListBox1.Name = "ListBox1"
+        Me.ListBox1.Size = New System.Drawing.Size(120, 88)
+        Me.ListBox1.Sorted = True
+        Me.ListBox1.TabIndex = 2
+        Me.ListBox1.Visible = False
+        '
+        'CMB2
+        '
+        Me.CMB2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.すべてをすべてをToolStripMenuItem, Me.選択範囲コピーToolStripMenuItem, Me.選択文字列を検索画面に送るToolStripMenuItem})
+        Me.CMB2.Name = "ContextMenuStrip2"
+        Me.CMB2.Size = New System.Drawing.Size(218, 70)
+        '
+        'すべてをすべてをToolStripMenuItem
+        '
+        Me.すべてをすべてをToolStripMenuItem.Image = CType(resources.GetObject("すべてをすべてをToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.すべてをすべてをToolStripMenuItem.Name = "すべてをすべてをToolStripMenuItem"
+        Me.すべてをすべてをToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
+        Me.すべてをすべてをToolStripMenuItem.Text = "すべてを選択 "
+        '
+        '選択範囲コピーToolStripMenuItem
+        '
+        Me.選択範囲コピーToolStripMenuItem.Image = CType(resources.GetObject("選択範囲コピーToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.選択範囲コピーToolStripMenuItem.Name = "選択範囲コピーToolStripMenuItem"
+        Me.選択範囲コピーToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
+        Me.選択範囲コピーToolStripMenuItem.Text = "選択範囲をコピー"
+        '
+        '選択文字列を検索画面に送るToolStripMenuItem
+        '
+        Me.選択文字列を検索画面に送るToolStripMenuItem.Image = CType(resources.GetObject("選択文字列を検索画面に送るToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.選択文字列を検索画面に送るToolStripMenuItem.Name = "選択文字列を検索画面に送るToolStripMenuItem"
+        Me.選択文字列を検索画面に送るToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
+        Me.選択文字列を検索画面に送るToolStripMenuItem.Text = "選択文字列を検索画面に送る"
+        '
+        'TextBox1
+        '
+        Me.TextBox1.ContextMenuStrip = Me.CMB2
+        Me.TextBox1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TextBox1.Location = New System.Drawing.Point(0, 0)
+        Me.TextBox1.Name = "TextBox1"
+        Me.TextBox1.ScrollBars = System.Windows.Forms.RichTextBoxScrollBars.Vertical
+        Me.TextBox1.Size = New System.Drawing.Size(292, 266)
+        Me.TextBox1.TabIndex = 4
+        Me.TextBox1.Text = ""
+        '
+        'frm汎用聖書ウインドウ
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(292, 266)
+        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.ListBox1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frm汎用聖書ウインドウ"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "frm汎用聖書ウインドウ"
+        Me.CMB2.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents CMB2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents すべてをすべてをToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 選択範囲コピーToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents 選択文字列を検索画面に送るToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
