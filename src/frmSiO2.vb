@@ -29,9 +29,9 @@ Public Class frm聖書ウインドウS
             ' Verse "0" lines are shown as bare text; others get a prefix, e.g. chapter 3, verse
             ' 16 gives " 3:16 text".
             If dSc = "0" Then
-                Data = Right(Dt, Len(Dt) - L3) + vbCrLf
+                Data = Strings.Right(Dt, Len(Dt) - L3) + vbCrLf
             Else
-                Data = Space(1) + dCp + ":" + dSc + Space(1) + Right(Dt, Len(Dt) - L3) + vbCrLf
+                Data = Space(1) + dCp + ":" + dSc + Space(1) + Strings.Right(Dt, Len(Dt) - L3) + vbCrLf
             End If
             BOX = BOX + Data
         Next i

@@ -95,7 +95,7 @@ Public Class frm本登録画面_新規
         End If
 
         If Len(Dt1) = 6 Then
-            Data = Left(Dt1, 5)
+            Data = Strings.Left(Dt1, 5)
 
             CheckStrN()
             If ValueStrN = False Then
@@ -109,8 +109,8 @@ Public Class frm本登録画面_新規
 
         Dim Dt3 As String
         Dim Dt4 As String
-        Dt3 = Left(Dt1, 5)
-        Dt4 = Right(Dt, 1)
+        Dt3 = Strings.Left(Dt1, 5)
+        Dt4 = Strings.Right(Dt, 1)
         Dim N1 As String = ""
         Select Case Dt4
             Case "0"
