@@ -1,0 +1,16 @@
+CREATE TABLE 続編表 (ID INTEGER PRIMARY KEY, 書名 TEXT, 略号 TEXT, Eabb TEXT, Ebook TEXT);
+INSERT INTO 続編表 VALUES (1, 'トビト記', 'トビ', 'Tob', 'Tobit');
+INSERT INTO 続編表 VALUES (2, 'ユディト記', 'ユディ', 'Jdt', 'Judith');
+INSERT INTO 続編表 VALUES (3, 'エステル記（ギリシア語）', 'エス・ギ', 'EsG', 'Esther (Greek)');
+INSERT INTO 続編表 VALUES (4, 'マカバイ記一', '一マカ', '1Ma', '1 Maccabees');
+INSERT INTO 続編表 VALUES (5, 'マカバイ記二', '二マカ', '2Ma', '2 Maccabees');
+INSERT INTO 続編表 VALUES (6, '知恵の書', '知恵', 'Wis', 'Wisdom');
+INSERT INTO 続編表 VALUES (7, 'シラ書〔集会の書〕', 'シラ', 'Sir', 'Sirach');
+INSERT INTO 続編表 VALUES (8, 'バルク書', 'バル', 'Bar', 'Baruch');
+INSERT INTO 続編表 VALUES (9, 'エレミヤの手紙', 'エレ・手', 'LJe', 'Letter of Jeremiah');
+INSERT INTO 続編表 VALUES (10, 'アザルヤの祈りと三人の若者の賛歌', 'アザ', 'Aza', 'Prayer of Azariah');
+INSERT INTO 続編表 VALUES (11, 'スザンナ', 'スザ', 'Sus', 'Susanna');
+INSERT INTO 続編表 VALUES (12, 'ベルと竜', 'ベル', 'Bel', 'Bel and the Dragon');
+INSERT INTO 続編表 VALUES (13, 'エズラ記（ギリシア語）', 'エズ・ギ', '1Es', '1 Esdras');
+INSERT INTO 続編表 VALUES (14, 'エズラ記（ラテン語）', 'エズ・ラ', '2Es', '2 Esdras');
+INSERT INTO 続編表 VALUES (15, 'マナセの祈り', 'マナ', 'Man', 'Prayer of Manasseh');
