@@ -90,7 +90,7 @@ Public Class frmTree小見出し
             If n = 0 Then
                 MsgBox("「" & mDt & "」には、「小見出し」がありません。", MsgBoxStyle.Information, jcbr) : rs.Close()
                 strDtKomidashi = ""
-                Dim strBk As String = CStr(i) : Dim Cp As Integer = 1
+                Dim strBk As String = Bkn(i) : Dim Cp As Integer = 1
                 FileName1 = "AppBibleDb.mdb"
                 Data = "Select * From Skdz Where (strBkn =""" & strBk & """) and ( Cp = " & Cp & ")"
                 zBkN = strBk
