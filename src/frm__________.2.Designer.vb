@@ -34,11 +34,11 @@ Partial Class frm続編_書名_略号一覧
         '
         'ZGrid
         '
-        Me.ZGrid.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.ZGrid.AutoSizeRowsMode = System.Windows.Forms.DataGridViewAutoSizeRowsMode.AllCells
         Me.ZGrid.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ZGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.ZGrid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn4, Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn3, Me.Column1, Me.DataGridViewTextBoxColumn2})
+        Me.ZGrid.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.ZGrid.Dock = System.Windows.Forms.DockStyle.Fill
         Me.ZGrid.Location = New System.Drawing.Point(0, 0)
         Me.ZGrid.Name = "ZGrid"

@@ -14,8 +14,8 @@ Public Class frm続編_書名_略号一覧
         Cursor.Current = Cursors.WaitCursor
 
         'データを設定する
-        Dim Nd As Long = n
-        ' Rows run from 1 to the shared n, matching the 1-based Jbk, Jbka, Ebka and Ebk arrays.
+        Dim Nd As Long = UBound(Jbk)
+        ' Rows run from 1 to 15, matching the 1-based Jbk, Jbka, Ebka and Ebk arrays.
         For i = 1 To Nd
             ZGrid.Rows.Add(i.ToString, Jbk(i), Jbka(i), Ebka(i), Ebk(i))
 
