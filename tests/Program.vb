@@ -1,6 +1,7 @@
 Imports System.Collections.Concurrent
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.CompilerServices
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Mono.Data.Sqlite
@@ -58,6 +59,38 @@ Module Program
         Return Main
     End Function
 
+    ''' <summary>The one open window of type T.</summary>
+    Public Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    ''' <summary>Raises a control's event as the framework does, through its protected On... method.</summary>
+    Public Sub Raise(target As Object, onEvent As String, e As EventArgs)
+        target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>
+    ''' Runs a job that ends the program (End) in a child run of this test alone, which prints each message box;
+    ''' returns the child's output, and fails when the child did not end.
+    ''' </summary>
+    Public Function Ends(body As Action, <CallerMemberName> Optional test As String = "") As String
+        If Environment.GetEnvironmentVariable("JB2008Z_END") = test Then
+            OnUI(body)
+            Console.WriteLine("NOT ENDED")
+            Environment.Exit(3)
+        End If
+        Dim child As New ProcessStartInfo("mono", """" & Folder & "JB2008Z.Tests.exe"" -method ""*." & test & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True}
+        child.EnvironmentVariables("JB2008Z_END") = test
+        Using run As Process = Process.Start(child)
+            Dim output As String = run.StandardOutput.ReadToEnd()
+            run.WaitForExit()
+            Assert.DoesNotContain("NOT ENDED", output)
+            Assert.DoesNotContain("Total:", output)
+            Return output
+        End Using
+    End Function
+
     Public Sub FreshData()
         For Each file As String In Directory.GetFiles(Folder & "appdata", "*", SearchOption.AllDirectories)
             Dim target As String = Folder & file.Substring(Folder.Length + "appdata/".Length)
@@ -110,6 +143,7 @@ Module Program
             Dim text As FieldInfo = form.GetType().GetField("msgbox_text", Hidden)
             If text Is Nothing Then Continue For
             Boxes.Add(CStr(text.GetValue(form)))
+            If Environment.GetEnvironmentVariable("JB2008Z_END") <> "" Then Console.WriteLine("BOX:" & Boxes.Last())
             Dim buttons As MessageBoxButtons = CType(form.GetType().GetField("msgbox_buttons", Hidden).GetValue(form), MessageBoxButtons)
             If Answer <> DialogResult.None Then
                 form.DialogResult = Answer
