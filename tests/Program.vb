@@ -6,6 +6,9 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Mono.Data.Sqlite
 
+' The tests share the program's folder, its data and one UI thread: they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the program's own code as its start does: on one UI thread, with the test exe's folder as the program's
 ''' folder (My.Application.Info.DirectoryPath) on a fresh copy of its data, answering the message boxes it shows.
