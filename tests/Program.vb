@@ -67,6 +67,14 @@ Module Program
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
 
+    ''' <summary>
+    ''' The window state the program set on a shown form: Mono's WindowState reports the X server's, which stays Normal
+    ''' where no window manager runs.
+    ''' </summary>
+    Public Function Asked(form As Form) As FormWindowState
+        Return CType(GetType(Form).GetField("window_state", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form), FormWindowState)
+    End Function
+
     ''' <summary>Raises a control's event as the framework does, through its protected On... method.</summary>
     Public Sub Raise(target As Object, onEvent As String, e As EventArgs)
         target.GetType().GetMethod(onEvent, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {e})
