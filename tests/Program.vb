@@ -20,6 +20,8 @@ Module Program
     Public ReadOnly Boxes As New List(Of String)
     ''' <summary>The answer to the next message boxes; None answers No, Cancel or OK, whichever the box has first.</summary>
     Public Answer As DialogResult
+    ''' <summary>What the user does in the next common dialog (a font dialog, say) before OK; without it, Cancel.</summary>
+    Public Choose As Action(Of CommonDialog)
 
     Private ReadOnly work As New BlockingCollection(Of Action)
     Private ReadOnly uiThread As Thread = StartUiThread()
@@ -37,7 +39,7 @@ Module Program
         Using done As New ManualResetEventSlim
             work.Add(Sub()
                          Try
-                             Boxes.Clear() : Answer = DialogResult.None
+                             Boxes.Clear() : Answer = DialogResult.None : Choose = Nothing
                              FreshData()
                              body()
                          Catch ex As Exception
@@ -151,6 +153,12 @@ Module Program
     Private Sub AnswerBoxes(sender As Object, e As EventArgs)
         Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
         For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
+            Dim owner As Object = form.GetType().GetField("owner", Hidden)?.GetValue(form)
+            If TypeOf owner Is CommonDialog AndAlso form.Visible Then
+                If Choose IsNot Nothing Then Choose(CType(owner, CommonDialog))
+                form.DialogResult = If(Choose Is Nothing, DialogResult.Cancel, DialogResult.OK)
+                Choose = Nothing
+            End If
             Dim text As FieldInfo = form.GetType().GetField("msgbox_text", Hidden)
             If text Is Nothing Then Continue For
             Boxes.Add(CStr(text.GetValue(form)))

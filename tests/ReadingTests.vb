@@ -2,14 +2,14 @@ Imports System.IO
 
 Public Class ReadingTests
 
-    Private Shared Function OpenChapter(tree As frm続編書TreeView, book As Integer, chapter As Integer) As frm汎用聖書ウインドウ
+    Friend Shared Function OpenChapter(tree As frm続編書TreeView, book As Integer, chapter As Integer) As frm汎用聖書ウインドウ
         Dim bookNode As TreeNode = tree.TreeView1.Nodes("SKDZ").Nodes(book - 1)
         tree.TreeView1.SelectedNode = bookNode
         tree.TreeView1.SelectedNode = bookNode.Nodes(chapter - 1)
         Return WinPanB(PanB)
     End Function
 
-    Private Shared Function BookTree() As frm続編書TreeView
+    Friend Shared Function BookTree() As frm続編書TreeView
         Start()
         Main.書章節から開くToolStripMenuItem.PerformClick()
         Return Open(Of frm続編書TreeView)()
