@@ -10,19 +10,26 @@ Module 汎用サブルーチン
     Public Sub UseDb()
         If cNn.State = 1 Then cNn.Close()
         FileLoc1 = My.Application.Info.DirectoryPath + "\db\" + FileName1
-        With cNn
-            .Provider = "Microsoft.Jet.OLEDB.4.0"
-            v = FileLoc1 : .Properties("Data Source").Value = v
-            v = PassW1 : .Properties("Jet OLEDB:Database Password").Value = v
-            .Open()
-        End With
+        OpenMdb(cNn, PassW1)
         rs.ActiveConnection = cNn
         rs1.ActiveConnection = cNn
         f = Data
     End Sub
 
     ''' <summary>
-    ''' J-ばいぶる2008のフォルダ（files\JB1MePath.ini）に JB2008.exe があれば strJB1Path に設定する。
+    ''' Opens the database file FileLoc1 on the connection, as the forms open theirs.
+    ''' </summary>
+    Private Sub OpenMdb(ByVal cn As Connection, ByVal password As String)
+        With cn
+            .Provider = "Microsoft.Jet.OLEDB.4.0"
+            v = FileLoc1 : .Properties("Data Source").Value = v
+            v = password : .Properties("Jet OLEDB:Database Password").Value = v
+            .Open()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Sets strJB1Path to J-ばいぶる2008's folder, named in files\JB1MePath.ini, when its JB2008.exe is there.
     ''' </summary>
     Public Sub CheckJB1MePath()
         strJB1Path = ""
@@ -34,7 +41,7 @@ Module 汎用サブルーチン
     End Sub
 
     ''' <summary>
-    ''' JBZinfo の info 1～13 を DtF1（F1）、DtF2（F2）へ読み込む。
+    ''' Reads rows 1 to 13 of JBZinfo's info table into DtF1 (F1) and DtF2 (F2).
     ''' </summary>
     Public Sub CheckJxInfo()
         OpenJxInfo()
@@ -47,17 +54,12 @@ Module 汎用サブルーチン
     End Sub
 
     ''' <summary>
-    ''' help\support\JBZinfo.mdb の info を更新用に rs（cNn1）に開く。
+    ''' Opens the info table of help\support\JBZinfo.mdb into rs on cNn1, for updating.
     ''' </summary>
     Public Sub OpenJxInfo()
         Data = "select * From info Where ID > 0"
         FileLoc1 = My.Application.Info.DirectoryPath + "\help\support\JBZinfo.mdb"
-        With cNn1
-            .Provider = "Microsoft.Jet.OLEDB.4.0"
-            v = FileLoc1 : .Properties("Data Source").Value = v
-            v = PassW3 : .Properties("Jet OLEDB:Database Password").Value = v
-            .Open()
-        End With
+        OpenMdb(cNn1, PassW3)
         With rs
             .CursorType = CursorTypeEnum.adOpenDynamic
             .LockType = LockTypeEnum.adLockOptimistic
@@ -66,7 +68,7 @@ Module 汎用サブルーチン
     End Sub
 
     ''' <summary>
-    ''' b の文字がひらかな（vHiraKana）、カタカナ（vKataKana）、漢字（vKanji）かを判定する。"" はどれでもない。
+    ''' Tells whether the character in b is hiragana (vHiraKana), katakana (vKataKana) or kanji (vKanji); "" is none.
     ''' </summary>
     Public Sub b_Checker()
         vHiraKana = IsKana(b, &H3041, &H309F)
@@ -75,7 +77,7 @@ Module 汎用サブルーチン
     End Sub
 
     ''' <summary>
-    ''' 完全一致検索で前後の文字を判定する：漢字（vKanji2）、カタカナ（vKataKana2）。
+    ''' For exact match, tells whether the neighbouring character in b is kanji (vKanji2) or katakana (vKataKana2).
     ''' </summary>
     Public Sub b_Checker2()
         vKanji2 = IsKanji(b)

@@ -15,6 +15,12 @@ Public Class ReadingTests
         Return Open(Of frm続編書TreeView)()
     End Function
 
+    Private Shared Function HeadingTree() As frmTree小見出し
+        Start()
+        Main.小見出しから開くToolStripMenuItem.PerformClick()
+        Return Open(Of frmTree小見出し)()
+    End Function
+
     <Fact>
     Public Sub BookTreeOpensChapterWindowsThatCloseWithIt()
         OnUI(Sub()
@@ -45,9 +51,7 @@ Public Class ReadingTests
     <Fact>
     Public Sub HeadingOpensItsChapterWithTheHeadingSelected()
         OnUI(Sub()
-                 Start()
-                 Main.小見出しから開くToolStripMenuItem.PerformClick()
-                 Dim tree As frmTree小見出し = Open(Of frmTree小見出し)()
+                 Dim tree As frmTree小見出し = HeadingTree()
                  Dim book As TreeNode = tree.TreeView1.Nodes("SKDZ").Nodes(0)
                  tree.TreeView1.SelectedNode = book
                  tree.TreeView1.SelectedNode = tree.TreeView1.Nodes("SKDZ")
@@ -64,9 +68,7 @@ Public Class ReadingTests
     <Fact>
     Public Sub BookWithoutHeadingsSaysSoAndOpensItsChapterOne()
         OnUI(Sub()
-                 Start()
-                 Main.小見出しから開くToolStripMenuItem.PerformClick()
-                 Dim tree As frmTree小見出し = Open(Of frmTree小見出し)()
+                 Dim tree As frmTree小見出し = HeadingTree()
                  tree.TreeView1.SelectedNode = tree.TreeView1.Nodes("SKDZ").Nodes(1)
                  Assert.Equal({"「ユディト記」には、「小見出し」がありません。"}, Boxes)
                  Dim reader As frm汎用聖書ウインドウK = Open(Of frm汎用聖書ウインドウK)()
@@ -93,9 +95,7 @@ Public Class ReadingTests
     <Fact>
     Public Sub ReaderRefusesSelectAllAndCopyInTrial()
         OnUI(Sub()
-                 Start()
-                 Main.小見出しから開くToolStripMenuItem.PerformClick()
-                 Dim tree As frmTree小見出し = Open(Of frmTree小見出し)()
+                 Dim tree As frmTree小見出し = HeadingTree()
                  tree.TreeView1.SelectedNode = tree.TreeView1.Nodes("SKDZ").Nodes(1)
                  Dim reader As frm汎用聖書ウインドウK = Open(Of frm汎用聖書ウインドウK)()
                  Boxes.Clear()
@@ -124,9 +124,7 @@ Public Class ReadingTests
     <Fact>
     Public Sub ReaderSendsTheSelectionToTheSearch()
         OnUI(Sub()
-                 Start()
-                 Main.小見出しから開くToolStripMenuItem.PerformClick()
-                 Dim tree As frmTree小見出し = Open(Of frmTree小見出し)()
+                 Dim tree As frmTree小見出し = HeadingTree()
                  tree.TreeView1.SelectedNode = tree.TreeView1.Nodes("SKDZ").Nodes(1)
                  Dim reader As frm汎用聖書ウインドウK = Open(Of frm汎用聖書ウインドウK)()
                  reader.TextBox1.Select(reader.TextBox1.Text.IndexOf("ニネベ"), 3)
