@@ -18,7 +18,7 @@ Module Program
     Public ReadOnly Folder As String = AppDomain.CurrentDomain.BaseDirectory
     ''' <summary>The texts of the message boxes shown during the test, in order.</summary>
     Public ReadOnly Boxes As New List(Of String)
-    ''' <summary>The answer to the next message boxes; None answers No, Cancel or OK, whichever the box has first.</summary>
+    ''' <summary>The answer to the next message boxes; None answers No to a yes-or-no box, Cancel to an OK-or-Cancel one, else OK.</summary>
     Public Answer As DialogResult
     ''' <summary>What the user does in the next common dialog (a font dialog, say) before OK; without it, Cancel.</summary>
     Public Choose As Action(Of CommonDialog)
