@@ -58,11 +58,10 @@ Module Program
     End Sub
 
     ''' <summary>Starts the program's main form with F2 of info ID 10 (the trial count) set to count.</summary>
-    Public Function Start(Optional count As String = "1") As StartMDI続編
+    Public Sub Start(Optional count As String = "1")
         SetInfo(10, count)
         Main.Show()
-        Return Main
-    End Function
+    End Sub
 
     ''' <summary>The one open window of type T.</summary>
     Public Function Open(Of T As Form)() As T
