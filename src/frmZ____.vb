@@ -549,7 +549,7 @@ ReturnX:
             NameFont = RichTextBox1.Font.Name.ToString
 
             Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
-            Dim s(10) As Integer
+            Dim s(Len(RichTextBox1.Text)) As Integer
 
             DtR = TextBox1.Text
             i = 0
@@ -557,7 +557,7 @@ ReturnX:
             ' Each pass finds the next occurrence after the previous start, then re-marks every
             ' occurrence found so far. For "神" in "神は神", s(0)=1 and s(1)=3, which gives
             ' SelectionStart 0 and 2, since InStr is 1-based and SelectionStart is 0-based.
-            Do
+            Do While DtR <> ""
                 s(i) = InStr(L + 1, RichTextBox1.Text, DtR, CompareMethod.Text)
                 If s(i) <> 0 Then L = s(i) Else Exit Do
                 i = i + 1
@@ -573,12 +573,12 @@ ReturnX:
             NameFont = RichTextBox1.Font.Name.ToString
 
             Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
-            Dim s(10) As Integer
+            Dim s(Len(RichTextBox1.Text)) As Integer
 
             DtR = TextBox1.Text
             i = 0
             L = 0
-            Do
+            Do While DtR <> ""
                 s(i) = InStr(L + 1, RichTextBox1.Text, DtR, CompareMethod.Text) '位置確認
                 If s(i) <> 0 Then L = s(i) Else Exit Do
                 i = i + 1
@@ -598,7 +598,7 @@ ReturnX:
             End If
             i = 0
             L = 0
-            Do
+            Do While DtR <> ""
                 s(i) = InStr(L + 1, RichTextBox1.Text, DtR, CompareMethod.Text) '位置確認
                 If s(i) <> 0 Then L = s(i) Else Exit Do
                 i = i + 1
@@ -688,11 +688,11 @@ ReturnX:
                 SizeFont = CInt(RichClip.Font.Size)
                 NameFont = RichClip.Font.Name.ToString
                 Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
-                Dim s(10) As Integer
+                Dim s(Len(RichClip.Text)) As Integer
                 DtR = TextBox1.Text
                 i = 0
                 L = 0
-                Do
+                Do While DtR <> ""
                     s(i) = InStr(L + 1, RichClip.Text, DtR, CompareMethod.Text)
                     If s(i) <> 0 Then L = s(i) Else Exit Do
                     i = i + 1

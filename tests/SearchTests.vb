@@ -43,6 +43,12 @@ Public Class SearchTests
                  Assert.Equal(Color.Red, Marked(window.RichTextBox1, "同胞", 1))
                  Assert.Equal("マカバイ記二", window.ToolTip1.ToolTipTitle)
                  Assert.Equal("2 Maccabees", window.ToolTip1.GetToolTip(window.CheckedListBox1))
+
+                 ' With the search box emptied, the verse shown next has nothing marked.
+                 window.TextBox1.Text = ""
+                 window.CheckedListBox1.SelectedIndex = 0
+                 window.RichTextBox1.Select(window.RichTextBox1.Text.IndexOf("同胞"), 2)
+                 Assert.False(window.RichTextBox1.SelectionFont.Bold)
              End Sub)
     End Sub
 
@@ -106,6 +112,11 @@ Public Class SearchTests
                  Assert.Equal(Color.Red, Marked(window.RichTextBox1, "ニネベ", 0))
                  window.CheckedListBox1.SelectedIndex = 2
                  Assert.Equal(Color.Blue, Marked(window.RichTextBox1, "バビロン", 0))
+
+                 ' Switching to AND clears the OR box: the verse shown next marks the first term alone.
+                 window.RadioButton1.Checked = True
+                 window.CheckedListBox1.SelectedIndex = 1
+                 Assert.Equal(Color.Red, Marked(window.RichTextBox1, "ニネベ", 0))
              End Sub)
     End Sub
 
@@ -161,6 +172,12 @@ Public Class SearchTests
                  Assert.Equal({"*******"}, lines.Skip(3))
                  Assert.Contains("\red255\green0\blue0", rtf)
                  Assert.Equal({"情報をRTF(色分け)コピーしました。"}, Boxes)
+
+                 ' With the search box emptied, the copy marks nothing.
+                 window.TextBox1.Text = ""
+                 window.Button10.PerformClick()
+                 Assert.DoesNotContain("\red255\green0\blue0", Clipboard.GetText(TextDataFormat.Rtf))
+                 Assert.Equal({"情報をRTF(色分け)コピーしました。", "情報をRTF(色分け)コピーしました。"}, Boxes)
              End Sub)
     End Sub
 
