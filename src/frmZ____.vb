@@ -643,7 +643,7 @@ ReturnX:
             MsgBox("コピーする箇所が設定されていません。", MsgBoxStyle.Information, jcbr)
             GoTo ReturnX
         Else
-            If n > 251 Then
+            If n > 250 Then
                 MsgBox("コピーする箇所が250節を超えています。" & vbCrLf & _
                        "250節以内に設定して下さい。" & vbCrLf & _
                        "また、複数の聖書からコピーする場合には、" & vbCrLf & _

@@ -164,7 +164,7 @@ Public Class frm続編書TreeView
                         ' This text must keep the "abbr N 章" form that the parse above relies on.
                         newNode2(J) = New TreeNode(LTrim(RTrim(Ebka(i))) + Space(1) + LTrim(RTrim(J)) + Space(1) + "章")
                         newNode1(i).Nodes.Add(newNode2(J))
-                        newNode1(i).ToolTipText = "z" & J
+                        newNode2(J).ToolTipText = "z" & J
                     Next
                     newNode1(i).Expand()
                 End If

@@ -34,6 +34,7 @@ Public Class frmメール書式
         Print(fileNo, "画面解像度：" & x.ToString & " X " & y.ToString & vbCrLf)
 
         Dt0 = System.Windows.Forms.SystemInformation.MenuFont.Size.ToString
+        Dt = ""
         If SystemInformation.MenuFont.Size = 12 Then Dt = "標準のﾌｫﾝﾄｻｲｽﾞ："
         If SystemInformation.MenuFont.Size = 13 Then Dt = "大きなﾌｫﾝﾄｻｲｽﾞ："
         If SystemInformation.MenuFont.Size = 16 Then Dt = "特大ﾌｫﾝﾄｻｲｽﾞ："
