@@ -355,7 +355,7 @@ Public Class StartMDI続編
 
         FileName1 = "Pro3.exe"
         FileLoc1 = My.Application.Info.DirectoryPath + "\" + FileName1
-        SName = "http://update.example/testup/pro3/joz/files/" + FileName1
+        SName = "https://update.example/testup/pro3/joz/files/" + FileName1
 
         Try
             Dim wc As New System.Net.WebClient()

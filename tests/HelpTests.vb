@@ -11,13 +11,17 @@ Public Class StubServer
     Implements IDisposable
 
     Public ReadOnly Port As Integer = FreePort()
+    ''' <summary>The lines the server logs, one a request.</summary>
+    Public ReadOnly Log As New Concurrent.ConcurrentQueue(Of String)
     Private ReadOnly run As Process
 
     Public Sub New()
         Dim www As String = Folder & "server/www/"
         Directory.CreateDirectory(www & "testup/pro3/joz/files")
         File.Copy(Folder & "JB2008Z.exe", www & "testup/pro3/joz/files/Pro3.exe", True)
-        run = Process.Start(New ProcessStartInfo("python3", $"""{Folder}server/server.py"" {Port} ""{www}""") With {.UseShellExecute = False})
+        run = Process.Start(New ProcessStartInfo("python3", $"""{Folder}server/server.py"" {Port} ""{www}""") With {.UseShellExecute = False, .RedirectStandardError = True})
+        AddHandler run.ErrorDataReceived, Sub(sender, e) Log.Enqueue(e.Data)
+        run.BeginErrorReadLine()
         For k As Integer = 1 To 100
             Try
                 Using client As New TcpClient("127.0.0.1", Port)
@@ -220,6 +224,8 @@ Public Class HelpTests
                  Main.自動更新ToolStripMenuItem.PerformClick()
                  Assert.Equal({"ﾈｯﾄ上に[旧約続編]の更新ﾌｧｲﾙはありません。"}, Boxes)
                  Assert.True(File.Exists(Folder & "Pro3.exe"))
+                 ' The update comes through a TLS tunnel to update.example, not as a plain request.
+                 Assert.True(Threading.SpinWait.SpinUntil(Function() server.Log.Any(Function(line) line?.Contains("""CONNECT update.example:443 ")), 5000))
              End Sub)
     End Sub
 
