@@ -58,7 +58,7 @@ Public Class frm汎用聖書ウインドウ
 
     End Sub
 
-    Private Sub すべてをすべてをToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles すべてをすべてをToolStripMenuItem.Click
+    Private Sub すべてを選択ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles すべてを選択ToolStripMenuItem.Click
         ' Select-all is blocked in trial mode too, not just copying.
         If OppTry = True Then
             Dim mgSS = MsgBox("試用起動では、情報のコピーをすることはできません。", MsgBoxStyle.Information, jcbr)

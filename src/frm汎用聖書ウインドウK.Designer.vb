@@ -25,7 +25,7 @@ Partial Class frm汎用聖書ウインドウK
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm汎用聖書ウインドウK))
         Me.CMB2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.すべてをすべてをToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.すべてを選択ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.選択範囲コピーToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.選択文字列を検索画面に送るToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TextBox1 = New System.Windows.Forms.RichTextBox()
@@ -34,17 +34,17 @@ Partial Class frm汎用聖書ウインドウK
         '
         'CMB2
         '
-        Me.CMB2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.すべてをすべてをToolStripMenuItem, _
+        Me.CMB2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.すべてを選択ToolStripMenuItem, _
                 Me.選択範囲コピーToolStripMenuItem, Me.選択文字列を検索画面に送るToolStripMenuItem})
         Me.CMB2.Name = "ContextMenuStrip2"
         Me.CMB2.Size = New System.Drawing.Size(218, 70)
         '
-        'すべてをすべてをToolStripMenuItem
+        'すべてを選択ToolStripMenuItem
         '
-        Me.すべてをすべてをToolStripMenuItem.Image = CType(resources.GetObject("すべてをすべてをToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.すべてをすべてをToolStripMenuItem.Name = "すべてをすべてをToolStripMenuItem"
-        Me.すべてをすべてをToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
-        Me.すべてをすべてをToolStripMenuItem.Text = "すべてを選択 "
+        Me.すべてを選択ToolStripMenuItem.Image = CType(resources.GetObject("すべてを選択ToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.すべてを選択ToolStripMenuItem.Name = "すべてを選択ToolStripMenuItem"
+        Me.すべてを選択ToolStripMenuItem.Size = New System.Drawing.Size(217, 22)
+        Me.すべてを選択ToolStripMenuItem.Text = "すべてを選択 "
         '
         '選択範囲コピーToolStripMenuItem
         '
@@ -89,7 +89,7 @@ Partial Class frm汎用聖書ウインドウK
 
     End Sub
     Friend WithEvents CMB2 As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents すべてをすべてをToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents すべてを選択ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 選択範囲コピーToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextBox1 As System.Windows.Forms.RichTextBox
     Friend WithEvents 選択文字列を検索画面に送るToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -64,7 +64,7 @@ Public Class frm汎用聖書ウインドウK
         Cursor.Current = Cursors.Default
     End Sub
 
-    Private Sub すべてをすべてをToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles すべてをすべてをToolStripMenuItem.Click
+    Private Sub すべてを選択ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles すべてを選択ToolStripMenuItem.Click
         If OppTry = True Then
             MsgBox("試用起動では、情報のコピーをすることはできません。", vbInformation, jcbr)
             Exit Sub

@@ -26,7 +26,7 @@ Partial Class frm聖書ウインドウS
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frm聖書ウインドウS))
         Me.TextBox1 = New System.Windows.Forms.RichTextBox()
         Me.CMB2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.すべてをすべてをToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.すべてを選択ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.選択範囲コピーToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CMB2.SuspendLayout()
         Me.SuspendLayout()
@@ -44,16 +44,16 @@ Partial Class frm聖書ウインドウS
         '
         'CMB2
         '
-        Me.CMB2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.すべてをすべてをToolStripMenuItem, Me.選択範囲コピーToolStripMenuItem})
+        Me.CMB2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.すべてを選択ToolStripMenuItem, Me.選択範囲コピーToolStripMenuItem})
         Me.CMB2.Name = "ContextMenuStrip2"
         Me.CMB2.Size = New System.Drawing.Size(155, 48)
         '
-        'すべてをすべてをToolStripMenuItem
+        'すべてを選択ToolStripMenuItem
         '
-        Me.すべてをすべてをToolStripMenuItem.Image = CType(resources.GetObject("すべてをすべてをToolStripMenuItem.Image"), System.Drawing.Image)
-        Me.すべてをすべてをToolStripMenuItem.Name = "すべてをすべてをToolStripMenuItem"
-        Me.すべてをすべてをToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
-        Me.すべてをすべてをToolStripMenuItem.Text = "すべてを選択 "
+        Me.すべてを選択ToolStripMenuItem.Image = CType(resources.GetObject("すべてを選択ToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.すべてを選択ToolStripMenuItem.Name = "すべてを選択ToolStripMenuItem"
+        Me.すべてを選択ToolStripMenuItem.Size = New System.Drawing.Size(154, 22)
+        Me.すべてを選択ToolStripMenuItem.Text = "すべてを選択 "
         '
         '選択範囲コピーToolStripMenuItem
         '
@@ -80,6 +80,6 @@ Partial Class frm聖書ウインドウS
     End Sub
     Friend WithEvents TextBox1 As System.Windows.Forms.RichTextBox
     Friend WithEvents CMB2 As ContextMenuStrip
-    Friend WithEvents すべてをすべてをToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents すべてを選択ToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents 選択範囲コピーToolStripMenuItem As ToolStripMenuItem
 End Class

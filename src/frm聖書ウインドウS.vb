@@ -75,7 +75,7 @@ Public Class frm聖書ウインドウS
 
     End Sub
 
-    Private Sub すべてをすべてをToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles すべてをすべてをToolStripMenuItem.Click
+    Private Sub すべてを選択ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles すべてを選択ToolStripMenuItem.Click
 
         TextBox1.SelectAll()
 

@@ -99,7 +99,7 @@ Public Class ReadingTests
                  tree.TreeView1.SelectedNode = tree.TreeView1.Nodes("SKDZ").Nodes(1)
                  Dim reader As frm汎用聖書ウインドウK = Open(Of frm汎用聖書ウインドウK)()
                  Boxes.Clear()
-                 reader.すべてをすべてをToolStripMenuItem.PerformClick()
+                 reader.すべてを選択ToolStripMenuItem.PerformClick()
                  reader.選択範囲コピーToolStripMenuItem.PerformClick()
                  Assert.Equal(0, reader.TextBox1.SelectionLength)
                  Assert.Equal({"試用起動では、情報のコピーをすることはできません。", "試用起動では、情報のコピーをすることはできません。"}, Boxes)
@@ -114,7 +114,7 @@ Public Class ReadingTests
                  reader.選択範囲コピーToolStripMenuItem.PerformClick()
                  Assert.Equal({"コピー範囲が指定されていません。"}, Boxes)
 
-                 reader.すべてをすべてをToolStripMenuItem.PerformClick()
+                 reader.すべてを選択ToolStripMenuItem.PerformClick()
                  reader.選択範囲コピーToolStripMenuItem.PerformClick()
                  Assert.Equal("トビト記 <1> 章" & vbCrLf & reader.TextBox1.Text & vbCrLf, Clipboard.GetText())
                  Assert.Equal("続編情報をコピーしました。", Boxes.Last())
