@@ -18,7 +18,7 @@ Public Class frm汎用聖書ウインドウ
         TextBox1.Text = ""
         n = winTree.ListBox1.Items.Count
         BOX = ""
-        Dim CompanyData, CompanyData2 As String
+        Dim Cp, Vs As String
         For i = 1 To n
             Dt = winTree.ListBox1.Items.Item(i - 1)
             ' Each item needs three Tb separators. With fewer, Mid gets a negative length and
@@ -27,13 +27,13 @@ Public Class frm汎用聖書ウインドウ
             L2 = InStr(L1 + 1, Dt, Tb, CompareMethod.Text)
             L3 = InStr(L2 + 1, Dt, Tb, CompareMethod.Text)
 
-            CompanyData = Mid(Dt, L1 + 1, L2 - L1 - 1)
-            CompanyData2 = Mid(Dt, L2 + 1, L3 - L2 - 1)
+            Cp = Mid(Dt, L1 + 1, L2 - L1 - 1)
+            Vs = Mid(Dt, L2 + 1, L3 - L2 - 1)
             ' A verse of "0" drops the prefix. Fields "3" and "5" with text "abc" give " 3:5 abc".
-            If CompanyData2 = "0" Then
+            If Vs = "0" Then
                 Data = Strings.Right(Dt, Len(Dt) - L3) & vbCrLf
             Else
-                Data = Space(1) & CompanyData & ":" & CompanyData2 & Space(1) & Strings.Right(Dt, Len(Dt) - L3) & vbCrLf
+                Data = Space(1) & Cp & ":" & Vs & Space(1) & Strings.Right(Dt, Len(Dt) - L3) & vbCrLf
             End If
             BOX = BOX & Data
         Next

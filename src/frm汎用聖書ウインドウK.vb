@@ -26,14 +26,14 @@ Public Class frm汎用聖書ウインドウK
             L1 = InStr(Dt, Tb)
             L2 = InStr(L1 + 1, Dt, Tb)
             L3 = InStr(L2 + 1, Dt, Tb)
-            Dim svT, svO As String
-            svT = Mid(Dt, L1 + 1, (L2 - L1 - 1))
-            svO = Mid(Dt, L2 + 1, L3 - L2 - 1)
+            Dim Cp, Vs As String
+            Cp = Mid(Dt, L1 + 1, L2 - L1 - 1)
+            Vs = Mid(Dt, L2 + 1, L3 - L2 - 1)
             ' When the second field is "0", the text is written without the number prefix.
-            If svO = "0" Then
+            If Vs = "0" Then
                 Data = Microsoft.VisualBasic.Right(Dt, Len(Dt) - L3) & vbCrLf
             Else
-                Data = Space(1) & svT & ":" & svO & Space(1) & Microsoft.VisualBasic.Right(Dt, Len(Dt) - L3) & vbCrLf
+                Data = Space(1) & Cp & ":" & Vs & Space(1) & Microsoft.VisualBasic.Right(Dt, Len(Dt) - L3) & vbCrLf
             End If
             BOX = BOX & Data
         Next

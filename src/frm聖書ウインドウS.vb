@@ -24,14 +24,14 @@ Public Class frm聖書ウインドウS
             L2 = InStr(L1 + 1, Dt, Tb, CompareMethod.Text)
             L3 = InStr(L2 + 1, Dt, Tb, CompareMethod.Text)
 
-            Dim dCp = Mid(Dt, L1 + 1, L2 - L1 - 1)
-            Dim dSc = Mid(Dt, L2 + 1, L3 - L2 - 1)
+            Dim Cp = Mid(Dt, L1 + 1, L2 - L1 - 1)
+            Dim Vs = Mid(Dt, L2 + 1, L3 - L2 - 1)
             ' Verse "0" lines are shown as bare text; others get a prefix, e.g. chapter 3, verse
             ' 16 gives " 3:16 text".
-            If dSc = "0" Then
+            If Vs = "0" Then
                 Data = Strings.Right(Dt, Len(Dt) - L3) + vbCrLf
             Else
-                Data = Space(1) + dCp + ":" + dSc + Space(1) + Strings.Right(Dt, Len(Dt) - L3) + vbCrLf
+                Data = Space(1) + Cp + ":" + Vs + Space(1) + Strings.Right(Dt, Len(Dt) - L3) + vbCrLf
             End If
             BOX = BOX + Data
         Next i
