@@ -8,33 +8,33 @@ Public Class frmZ語句検索
     ''' above that of the code after "ヴ" and below that of the code after "瑤".
     ''' </summary>
     Private Sub Kanji_Checker()
-        If 変数_一般.b = "" Then
+        If b = "" Then
             kanji = False
         Else
-            If 変数_一般.b = "─" Then
+            If b = "─" Then
                 kanji = False
             Else
-                If 変数_一般.b = "。" Then
+                If b = "。" Then
                     kanji = False
                 Else
-                    If 変数_一般.b = "、" Then
+                    If b = "、" Then
                         kanji = False
                     Else
-                        If 変数_一般.b = "「" Then
+                        If b = "「" Then
                             kanji = False
                         Else
-                            If 変数_一般.b = "」" Then
+                            If b = "」" Then
                                 kanji = False
                             Else
                                 Dim HcCode As String
                                 Dim HtCode As String
-                                Dim strHex1 As String = Hex(Asc(変数_一般.b))
+                                Dim strHex1 As String = Hex(Asc(b))
                                 HcCode = Hex(Asc("瑤") + 1)
-                                Dim strHex2 As String = Hex(Asc(変数_一般.b))
+                                Dim strHex2 As String = Hex(Asc(b))
                                 HtCode = Hex(Asc("ヴ") + 1)
                                 If strHex1 < HcCode Then
                                     If strHex2 > HtCode Then
-                                        変数_一般.kanji = True
+                                        kanji = True
                                     Else
                                         kanji = False
                                     End If
@@ -66,12 +66,12 @@ Public Class frmZ語句検索
 
         REC1.CursorType = CursorTypeEnum.adOpenDynamic
         REC1.LockType = LockTypeEnum.adLockOptimistic
-        REC1.Open(変数_一般.bk, CONT1, , , 2)
+        REC1.Open(bk, CONT1, , , 2)
 
         '登録開始（戻す方法は見つからず）
         REC1.AddNew()
         'データの設定
-        REC1.Fields("text").Value = 変数_一般.strKANJI
+        REC1.Fields("text").Value = strKANJI
         ' Update writes the new row at once; no transaction surrounds it.
         REC1.Update()
 
@@ -88,7 +88,7 @@ Public Class frmZ語句検索
         Dim kj(5) As String
         FileName1 = "AppBibleDb.mdb"
         Data = "Select * From Skdz Where ID > 0"
-        汎用サブルーチン.UseDb()
+        UseDb()
         rs1.Open(f)
         ' If the recordset reports a count of -1, the loop runs zero times.
         n = rs1.RecordCount
@@ -118,17 +118,17 @@ Public Class frmZ語句検索
                         b = Mid(Dt, J, 1)
                         Kanji_Checker()
                         If kanji = True Then
-                            kj(2) = 変数_一般.b
+                            kj(2) = b
                             J = J + 1
                             b = Mid(Dt, J, 1)
                             Kanji_Checker()
                             If kanji = True Then
-                                kj(3) = 変数_一般.b
+                                kj(3) = b
                                 J = J + 1
                                 b = Mid(Dt, J, 1)
                                 Kanji_Checker()
                                 If kanji = True Then
-                                    kj(4) = 変数_一般.b
+                                    kj(4) = b
                                     J = J + 1
                                     b = Mid(Dt, J, 1)
                                     Kanji_Checker()
@@ -167,7 +167,7 @@ Public Class frmZ語句検索
         ' A single hiragana or katakana character is refused; longer kana terms pass.
         If Len(Dt) = 1 Then
             b = Dt
-            汎用サブルーチン.b_Checker() '文字列がカタカナか判定
+            b_Checker() '文字列がカタカナか判定
             If vHiraKana = True Or vKataKana = True Then
                 MsgBox("ひらかな/カタカナの一文字の検索はできません。", MsgBoxStyle.Critical, jcbr)
                 GoTo ReturnX
@@ -187,7 +187,7 @@ Public Class frmZ語句検索
             FileName1 = "AppBibleDb.mdb"
             ' Single quotes are doubled so the term stays inside the SQL string literal.
             Data = "Select * From Skdz Where text LIKE '%" + Replace(Dt, "'", "''") + "%'"
-            汎用サブルーチン.UseDb()
+            UseDb()
             rs1.Open(f)
             n = rs1.RecordCount
 
@@ -249,13 +249,13 @@ kanzen:
             '文字列長さ
             For J = 1 To Len(Dt)
                 b = Mid(Dt, J, 1)
-                汎用サブルーチン.b_Checker()
+                b_Checker()
             Next
 
             FileName1 = "AppBibleDb.mdb"
 
             Data = "Select * From Skdz Where text LIKE '%" + Replace(Dt, "'", "''") + "%'"
-            汎用サブルーチン.UseDb()
+            UseDb()
             rs1.Open(f)
             n = rs1.RecordCount
             For i = 1 To n
@@ -267,7 +267,7 @@ kanzen:
                 If CInt(Vs) <> 0 Then
                     Dt = LTrim(RTrim(TextBox1.Text))
                     b = Strings.Left(Dt, 1)
-                    汎用サブルーチン.b_Checker()
+                    b_Checker()
                     Dt0 = CStr(rs1.Fields("TEXT").Value)
                     Dim x1 As Integer
                     If vKanji = True Then
@@ -276,16 +276,16 @@ kanzen:
                         ' character.
                         If x1 = 1 Then
                             b = ""
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                         Else
                             b = Mid(Dt0, x1 - 1, 1)
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                         End If
                         If vKanji2 <> True Then
                             ' The following character is the one at Len(Dt) + x1. Past the end,
                             ' Mid returns "".
                             b = Mid(Dt0, Len(Dt) + x1, 1)
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                             If vKanji2 <> True Then
                                 If InStr(TextX, Dt, CompareMethod.Binary) <> 0 Then
                                     ResultList.Items.Add(strID & Tb & BkN & Tb & Cp & Tb & Vs & Tb & TextX)
@@ -297,14 +297,14 @@ kanzen:
                         x1 = InStr(Dt0, Dt, CompareMethod.Text)
                         If x1 = 1 Then
                             b = ""
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                         Else
                             b = Mid(Dt0, x1 - 1, 1)
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                         End If
                         If vKataKana2 <> True Then
                             b = Mid(Dt0, Len(Dt) + x1, 1)
-                            汎用サブルーチン.b_Checker2()
+                            b_Checker2()
                             If vKataKana2 <> True Then
                                 If InStr(TextX, Dt, CompareMethod.Binary) <> 0 Then
                                     ResultList.Items.Add(strID & Tb & BkN & Tb & Cp & Tb & Vs & Tb & TextX)
@@ -354,7 +354,7 @@ kanzen:
             ' Only the second term is checked here, because the first was checked above.
             If Len(Dt) = 1 Then
                 b = Dt
-                汎用サブルーチン.b_Checker()
+                b_Checker()
                 If vHiraKana = True Or vKataKana = True Then
                     MsgBox("ひらかな/カタカナの一文字の検索はできません。", MsgBoxStyle.Critical, jcbr)
                     GoTo ReturnX
@@ -368,7 +368,7 @@ kanzen:
                 Cursor.Current = Cursors.WaitCursor
                 FileName1 = "AppBibleDb.mdb"
                 Data = "Select * From Skdz Where (TEXT LIKE '%" + Replace(Dt, "'", "''") + "%') and ( TEXT LIKE '%" + Replace(Dt2, "'", "''") + "%')"
-                汎用サブルーチン.UseDb()
+                UseDb()
                 rs1.Open(f)
                 n = rs1.RecordCount
 
@@ -430,7 +430,7 @@ kanzen:
             Cursor.Current = Cursors.WaitCursor
             FileName1 = "AppBibleDb.mdb"
             Data = "Select * From Skdz Where (TEXT LIKE '%" + Replace(Dt, "'", "''") + "%') OR ( TEXT LIKE '%" + Replace(Dt3, "'", "''") + "%')"
-            汎用サブルーチン.UseDb()
+            UseDb()
             rs1.Open(f)
             n = rs1.RecordCount
 
@@ -486,10 +486,10 @@ ReturnX:
     ''' mkKen is 1 only while this window is open.
     ''' </summary>
     Private Sub frmZ語句検索_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        変数_ウインドウ.mkKen = 0
+        mkKen = 0
     End Sub
     Private Sub frmZ語句検索_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        変数_ウインドウ.mkKen = 1
+        mkKen = 1
         Label1.Text = ""  '前回情報を識別させない
         Label6.Text = ""  '前回情報を識別させない
         ' Checking RadioButton3 here runs its CheckedChanged handler, which selects one-word mode.
