@@ -29,7 +29,6 @@ Public Class StartMDI続編
     Private Sub 終了ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 終了ToolStripMenuItem1.Click
         response = MsgBox("続編を終了しますか？", MsgBoxStyle.YesNo, evnorex)
         If response = MsgBoxResult.No Then Exit Sub
-        Dim b As Boolean = False
         NotifyIcon1.Visible = False
         End
     End Sub
@@ -187,7 +186,7 @@ Public Class StartMDI続編
         myDialog.AllowVerticalFonts = False
         myDialog.Font = JpnFont
         If myDialog.ShowDialog() = DialogResult.OK Then
-            response = MsgBox("日本語表示フォントを変更しますか？" + vbCrLf + "書体：" + myDialog.Font.Name.ToString + " サイズ：" + myDialog.Font.Size.ToString + " " + myDialog.Font.Style.ToString, MsgBoxStyle.OkCancel, evnorex)
+            response = MsgBox("日本語表示フォントを変更しますか？" + vbCrLf + "書体：" + myDialog.Font.Name + " サイズ：" + myDialog.Font.Size.ToString + " " + myDialog.Font.Style.ToString, MsgBoxStyle.OkCancel, evnorex)
             If response = MsgBoxResult.Cancel Then Exit Sub
 
             'Jfont.txt書込都度/新規時作成

@@ -35,7 +35,7 @@ Public Class frmTree小見出し
         Dim Bknum As String
         Dim Kencrt As Boolean
         Dim mDt As String
-        Bknum = TreeView1.SelectedNode.Name.ToString()
+        Bknum = TreeView1.SelectedNode.Name
         Kencrt = True
         If Len(Bknum) = 4 Then
             n = 0

@@ -28,12 +28,11 @@ Public Class frmZ語句検索
                             Else
                                 Dim HcCode As String
                                 Dim HtCode As String
-                                Dim strHex1 As String = Hex(Asc(b))
+                                Dim strHex As String = Hex(Asc(b))
                                 HcCode = Hex(Asc("瑤") + 1)
-                                Dim strHex2 As String = Hex(Asc(b))
                                 HtCode = Hex(Asc("ヴ") + 1)
-                                If strHex1 < HcCode Then
-                                    If strHex2 > HtCode Then
+                                If strHex < HcCode Then
+                                    If strHex > HtCode Then
                                         kanji = True
                                     Else
                                         kanji = False
@@ -546,7 +545,7 @@ ReturnX:
             ' CInt rounds to even at .5, so a 10.5 pt font gives a 10 pt bold font and 11.5 pt
             ' gives 12 pt.
             SizeFont = CInt(RichTextBox1.Font.Size)
-            NameFont = RichTextBox1.Font.Name.ToString
+            NameFont = RichTextBox1.Font.Name
 
             Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
             Dim s(Len(RichTextBox1.Text)) As Integer
@@ -570,7 +569,7 @@ ReturnX:
             Loop
         Else
             SizeFont = CInt(RichTextBox1.Font.Size)
-            NameFont = RichTextBox1.Font.Name.ToString
+            NameFont = RichTextBox1.Font.Name
 
             Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
             Dim s(Len(RichTextBox1.Text)) As Integer
@@ -686,7 +685,7 @@ ReturnX:
                 Dim TextX As String = LTrim(Strings.Right(Dt, Len(Dt) - L4))
                 RichClip.Text = Label2.Text + Space(1) + TextX + vbCrLf + "*******"
                 SizeFont = CInt(RichClip.Font.Size)
-                NameFont = RichClip.Font.Name.ToString
+                NameFont = RichClip.Font.Name
                 Dim boldFont As New Font(NameFont, SizeFont, FontStyle.Bold)
                 Dim s(Len(RichClip.Text)) As Integer
                 DtR = TextBox1.Text
@@ -790,7 +789,7 @@ ReturnX:
         UseDb()
         rs.Open(f)
         n = rs.RecordCount
-        i = CLng(rs.Fields("ID").Value)
+        i = CInt(rs.Fields("ID").Value)
         rs.Close()
         L = InStr(Dt, ":", CompareMethod.Text)
         Dim CpX As String = Mid(Dt, 5, L - 5)

@@ -74,14 +74,14 @@ Public Class frm汎用聖書ウインドウ
         End If
 
         If Len(TextBox1.SelectedText) = 0 Then
-            Dim mgSS = MsgBox("コピー範囲が指定されていません。", MsgBoxStyle.Information, jcbr)
+            MsgBox("コピー範囲が指定されていません。", MsgBoxStyle.Information, jcbr)
             Exit Sub
         End If
         My.Computer.Clipboard.Clear()
         ' The window title (book and chapter) goes on the first line, above the selection.
         Dt = Me.Text & vbCrLf & TextBox1.SelectedText & vbCrLf
         My.Computer.Clipboard.SetText(Dt, TextDataFormat.Text)
-        Dim mgSD = MsgBox("続編情報をコピーしました。", MsgBoxStyle.Information, jcbr)
+        MsgBox("続編情報をコピーしました。", MsgBoxStyle.Information, jcbr)
     End Sub
 
     Private Sub CMB2_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles CMB2.Opening

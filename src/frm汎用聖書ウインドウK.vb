@@ -58,8 +58,8 @@ Public Class frm汎用聖書ウインドウK
         Dim fileW As String = My.Application.Info.DirectoryPath & "\temp\MyBwSize.ini"
         fileNo = FreeFile()
         FileOpen(fileNo, fileW, OpenMode.Output)
-        Print(fileNo, (WinW_.ToString + vbCrLf))
-        Print(fileNo, (WinH_.ToString + vbCrLf))
+        Print(fileNo, WinW_.ToString + vbCrLf)
+        Print(fileNo, WinH_.ToString + vbCrLf)
         FileClose(fileNo)
         Cursor.Current = Cursors.Default
     End Sub

@@ -64,7 +64,6 @@ Public Class frm続編書TreeView
                 L1 = InStr(L + 1, Dt, Space(1))
                 CpN = Mid(Dt, L + 1, L1 - L)
 
-                Dim ci As String : ci = CpN.ToString
                 ' Only the first three characters are used, so this matches only three-character
                 ' abbreviations.
                 Dim bkAbb As String = Strings.Left(Dt, 3)

@@ -54,7 +54,7 @@ Public Class frm聖書ウインドウS
         Cursor.Current = Cursors.WaitCursor
         WinW_ = Me.Width
         WinH_ = Me.Height
-        Dim bwSize As String = My.Application.Info.DirectoryPath & ("\temp\MyBwSize.ini")
+        Dim bwSize As String = My.Application.Info.DirectoryPath & "\temp\MyBwSize.ini"
         fileNo = FreeFile()
         ' Output mode replaces the file on every resize; it holds width, then height, one per
         ' line.
