@@ -105,9 +105,8 @@ Public Class 続編_働きマン
                 v = PassW1 : .Properties("Jet OLEDB:Database Password").Value = v
                 .Open()
             End With
-            ' Cursor type 2 and lock type 3 are ADO's dynamic cursor and optimistic locking, which
-            ' let Update write the fields back.
-            With rs : .CursorType = 2 : .LockType = 3
+            ' A dynamic cursor with optimistic locking lets Update write the fields back.
+            With rs : .CursorType = ADODB.CursorTypeEnum.adOpenDynamic : .LockType = ADODB.LockTypeEnum.adLockOptimistic
                 .Open(Data, cNn1)
             End With
             Dt1 = rs.Fields("cvc").Value.ToString
