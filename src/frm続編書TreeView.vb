@@ -110,10 +110,10 @@ Public Class frm続編書TreeView
                 WinPanB(PanB + 1) = New frm汎用聖書ウインドウ
                 If PanB = 0 Then
                     ' Windows cascade 30 px per open window to the right of the tree. With PanB=2
-                    ' the window opens at (WinTree.Width+60, 90).
-                    WinPanB(PanB + 1).Location = New Point(WinTree.Width, 0)
+                    ' the window opens at (winTree.Width+60, 90).
+                    WinPanB(PanB + 1).Location = New Point(winTree.Width, 0)
                 Else
-                    WinPanB(PanB + 1).Location = New Point(WinTree.Width + (30 * PanB), 30 * (PanB + 1))
+                    WinPanB(PanB + 1).Location = New Point(winTree.Width + (30 * PanB), 30 * (PanB + 1))
                 End If
                 WinPanB(PanB + 1).Size = New Size(WinW_, WinH_)
                 WinPanB(PanB + 1).MdiParent = StartMDI続編
