@@ -820,22 +820,22 @@ ReturnX:
         zBkN = CStr(i)
         ListBox3.Items.Clear()
         Dim Id As Integer
-        Dim Vs2 As String
+        Dim Ts As String
         Dim vs As Integer
-        Dim BkN As Integer
+        Dim Cp As Integer
         For J = 1 To n
             Id = CInt(rs.Fields("ID").Value)
             vs = CInt(rs.Fields("Vs").Value)
-            BkN = CInt(rs.Fields("Cp").Value)
-            Vs2 = rs.Fields("text").Value.ToString
-            Dim CpX2 As String = LTrim(RTrim(CStr(Id)))
+            Cp = CInt(rs.Fields("Cp").Value)
+            Ts = rs.Fields("text").Value.ToString
+            Dim strID As String = LTrim(RTrim(CStr(Id)))
             ' IDs are padded to four digits because ListBox3 is Sorted and sorts as text. "0010"
             ' follows "0009", whereas "10" would come before "9". IDs of five or more digits are
             ' left as they are.
-            If Len(CpX2) = 1 Then CpX2 = "000" + CpX2
-            If Len(CpX2) = 2 Then CpX2 = "00" + CpX2
-            If Len(CpX2) = 3 Then CpX2 = "0" + CpX2
-            Dt = CpX2 + Tb + CStr(BkN) + Tb + CStr(vs) + Tb + Vs2
+            If Len(strID) = 1 Then strID = "000" + strID
+            If Len(strID) = 2 Then strID = "00" + strID
+            If Len(strID) = 3 Then strID = "0" + strID
+            Dt = strID + Tb + CStr(Cp) + Tb + CStr(vs) + Tb + Ts
             ListBox3.Items.Add(Dt)
             rs.MoveNext()
         Next

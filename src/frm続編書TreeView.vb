@@ -88,20 +88,20 @@ Public Class frm続編書TreeView
                 n = rs.RecordCount
                 ListBox1.Items.Clear()
 
-                Dim ix1, ix2, ix3 As Integer
-                Dim ic As String
+                Dim ID, Vs, Cp As Integer
+                Dim Ts As String
                 For J = 1 To n
-                    ix1 = rs.Fields("ID").Value
-                    ix2 = rs.Fields("Vs").Value
-                    ix3 = rs.Fields("Cp").Value
-                    ic = rs.Fields("text").Value.ToString
-                    Dt = LTrim(RTrim(ix1))
+                    ID = rs.Fields("ID").Value
+                    Vs = rs.Fields("Vs").Value
+                    Cp = rs.Fields("Cp").Value
+                    Ts = rs.Fields("text").Value.ToString
+                    Dt = LTrim(RTrim(ID))
                     ' IDs are zero-padded to four digits so the sorted ListBox orders them by
                     ' number, for example 7 becomes "0007".
                     If Len(Dt) = 1 Then Dt = "000" & Dt
                     If Len(Dt) = 2 Then Dt = "00" & Dt
                     If Len(Dt) = 3 Then Dt = "0" & Dt
-                    Dt = Dt & Tb & ix3 & Tb & ix2 & Tb & ic
+                    Dt = Dt & Tb & Cp & Tb & Vs & Tb & Ts
                     ListBox1.Items.Add(Dt)
                     rs.MoveNext()
                 Next
