@@ -1,10 +1,10 @@
 Public Class frmマニュアル
-    Private Sub TreeHelpForm_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmマニュアル_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' oMtHelp records whether this window is open: 1 after Load, 0 after closing.
         oMtHelp = 0
     End Sub
 
-    Private Sub TreeHelpForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmマニュアル_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         oMtHelp = 1
 
         Dim nodR00 As TreeNode

@@ -1,10 +1,10 @@
 Public Class frmメール書式
 
-    Private Sub FormatMailSupportForm01_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmメール書式_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Cleared on close, so oMfmH reads 1 only while this form is loaded.
         oMfmH = 0
     End Sub
-    Private Sub FormatMailSupportForm01_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmメール書式_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         oMfmH = 1
 
